@@ -1,0 +1,73 @@
+Public Class ext
+    ''' <summary>
+    ''' Language index from the first line of lang.txt: 0 is Portuguese, 1 is English.
+    ''' </summary>
+    Dim ia
+    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+        Select Case ia
+            Case 0
+                ListBox1.Items.Add(InputBox("Digite a extensão que deseja adicionar, sem '.'"))
+
+            Case 1
+                ListBox1.Items.Add(InputBox("Input the desired extension without '.'"))
+
+        End Select
+
+        ' Rewrites extensions.txt from the whole list, one entry per line, replacing its old
+        ' contents.
+        Dim saz As New IO.StreamWriter(Application.StartupPath & "/extensions.txt", False, System.Text.Encoding.Default)
+        Dim i As Integer
+        For i = 0 To ListBox1.Items.Count - 1
+            saz.WriteLine(ListBox1.Items(i))
+        Next
+        saz.Dispose()
+        saz.Close()
+    End Sub
+
+    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+        ListBox1.Items.Remove(ListBox1.SelectedItem)
+        ' Saves the list again so the file matches it after the removal.
+        Dim saz As New IO.StreamWriter(Application.StartupPath & "/extensions.txt", False, System.Text.Encoding.Default)
+        Dim i As Integer
+        For i = 0 To ListBox1.Items.Count - 1
+            saz.WriteLine(ListBox1.Items(i))
+        Next
+        saz.Dispose()
+        saz.Close()
+
+    End Sub
+
+    Private Sub ext_unLoad(ByVal sender As Object, ByVal e As System.EventArgs) Handles MyBase.FormClosing
+        ' Undoes the disable in ext_Load, so the editor is usable again.
+        main.Enabled = True
+    End Sub
+
+    Private Sub ext_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
+        main.Enabled = False
+        Dim ld() As String
+        ' Only the first CR LF line is used; CInt throws if it is not a number.
+        ld = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), Chr(13) + Chr(10))
+        ia = CInt(ld(0))
+        Select Case ia
+            Case 0
+                Me.Text = "Extensões"
+                OK_Button.Text = "Adicionar"
+                Cancel_Button.Text = "Remover"
+            Case 1
+                Me.Text = "Extensions"
+                OK_Button.Text = "Add"
+                Cancel_Button.Text = "Remove"
+        End Select
+
+        Dim sns() As String
+        ' The newline after the last entry yields an empty final piece, skipped below.
+        sns = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/extensions.txt", System.Text.Encoding.Default), Chr(13) + Chr(10))
+        Dim i As Integer
+        For i = 0 To sns.Length - 1
+            If sns(i) = Nothing Or sns(i) = "" Then
+            Else
+                ListBox1.Items.Add(sns(i))
+            End If
+        Next
+    End Sub
+End Class

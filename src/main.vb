@@ -1,0 +1,195 @@
+Imports Microsoft.VisualBasic.FileIO.FileSystem
+Imports System.IO
+Imports System.Runtime.InteropServices
+
+Public Class main
+    Dim wn As String = Environment.GetEnvironmentVariable("windir")
+    Dim ia = 1
+    Private Sub main_Closing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
+        ' Application.Exit also closes other open forms, such as the one shown by
+        ' ToolStripButton4.
+        Application.Exit()
+    End Sub
+    Private Sub main_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
+        Dim langa() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
+        ' The first line of lang.txt selects the language: 0 is Portuguese and 1 is English. CInt
+        ' throws if that line is not numeric.
+        ia = CInt(langa(0))
+        Select Case ia
+            Case 0
+                'sopt
+                Me.Text = "Bros Edit - General Editor"
+                'Toolstrip2
+                ToolStripButton2.Text = "Adicionar Pasta"
+                'Toolstrip3
+                ToolStripButton3.Text = "Abrir Pasta"
+                'Toolstrip1
+                ToolStripButton1.Text = "Salvar"
+                'Toolstrip4
+                ToolStripButton4.Text = "Extensões"
+            ' English keeps the toolbar texts set in the designer.
+            Case 1
+                'Sopt
+                Me.Text = "Bros Edit - General Editor"
+        End Select
+    End Sub
+    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged
+        TextBox1.Size = New Size(Me.Width - 198, Me.Height - 60)
+        ' Width - (Width - 176) is always 176, so the tree width stays fixed. A 1000-pixel form
+        ' gives the text box 802 and the tree 176.
+        TreeView1.Size = New Size(Me.Width - (Me.Width - 176), Me.Height - 60)
+    End Sub
+    Dim fs As FileAttribute = Nothing
+    Dim ms, ms2
+    Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton3.Click
+        Dim fb As New FolderBrowserDialog
+        Select Case ia
+            Case 0
+                ms = "Gostaria de checar as sub pastas tambêm ?"
+                ms2 = "O arquivo escolhido não é do formato TXT, C ou H, ou editor abrirará com o programa padrão."
+            Case 1
+                ms = "Do you wanna check for subfolders too ?"
+                ms2 = "The selected file is not a TXT, C or H file, the editor will open it with the default program"
+        End Select
+        fb.ShowDialog()
+        If fb.SelectedPath = Nothing Or fb.SelectedPath = "" Then Exit Sub
+
+        Cursor.Current = Cursors.WaitCursor
+        Dim s
+        If MsgBox(ms, vbYesNo) = vbYes Then
+            s = My.Computer.FileSystem.GetFiles(fb.SelectedPath, FileIO.SearchOption.SearchAllSubDirectories)
+        Else
+            s = My.Computer.FileSystem.GetFiles(fb.SelectedPath)
+        End If
+        ' Open Folder replaces the whole tree, while Add Folder appends a root and collapses every
+        ' root.
+        TreeView1.Nodes.Clear()
+        Dim sty() As String = Split(fb.SelectedPath, "\")
+        Dim a As Integer
+        ' Image index 0 is the normal icon and 1 the selected icon. File nodes use index 2.
+        a = TreeView1.Nodes.Add(sty(sty.Length - 1), sty(sty.Length - 1), 0, 1).Index
+        ih = sty(sty.Length - 1)
+        TreeView1.Nodes(a).ToolTipText = fb.SelectedPath
+        Dim b
+        For b = 0 To (s.Count - 1)
+            Dim x() As String
+            x = Split(s.Item(b).ToString, "\")
+            TreeView1.Nodes(a).Nodes.Add(x(x.Length - 1), x(x.Length - 1), 2, 2)
+            ' A new root has no children, so child b is always the node just added in this loop.
+            TreeView1.Nodes(a).Nodes.Item(b).ToolTipText = s.Item(b).ToString
+        Next
+        TreeView1.Nodes(a).Expand()
+        ToolStripButton1.Enabled = True
+        Cursor.Current = Cursors.Arrow
+        ToolStripButton2.Enabled = True
+    End Sub
+    Dim ih
+    Private Sub TreeView1_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
+        ' ih holds only the name of the most recently added folder root, so any node whose text
+        ' equals it is treated as that root and never read as a file.
+        If TreeView1.SelectedNode.Text = ih Then
+            Exit Sub
+        End If
+        Dim d As Boolean = 0
+        ' The file is read again on every selection, with one extension per line and no dot.
+        Dim i() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/extensions.txt", System.Text.Encoding.Default), vbNewLine)
+        Dim a As Integer
+        For a = 0 To (i.Length - 1)
+            ' EndsWith here is case-sensitive, so an entry "txt" matches "notes.txt" but not
+            ' "NOTES.TXT".
+            If Not TreeView1.SelectedNode.ToolTipText.EndsWith("." & i(a)) Then
+                d = 1
+            Else
+                d = 0
+                Exit For
+            End If
+        Next
+        ' d ends True only when no line of extensions.txt matched, because the first match resets
+        ' it and leaves the loop.
+        If d Then
+            If MsgBox(ms2, vbOKCancel, "!!!!!!!!") = vbCancel Then Exit Sub
+            Try
+                Process.Start(TreeView1.SelectedNode.ToolTipText)
+            Catch ex As Exception
+                MsgBox(ex.Message)
+            End Try
+            Exit Sub
+        End If
+        'end
+        Dim ma() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
+        ia = CInt(ma(0))
+        Select Case ia
+            Case 0
+                ToolStripLabel1.Text = "Editando: " & TreeView1.SelectedNode.Text
+            Case 1
+                ToolStripLabel1.Text = "Editing: " & TreeView1.SelectedNode.Text
+        End Select
+
+        TextBox1.Enabled = True
+        TextBox1.BackColor = Color.White
+        TextBox1.Text = My.Computer.FileSystem.ReadAllText(TreeView1.SelectedNode.ToolTipText, System.Text.Encoding.Default)
+    End Sub
+
+    Private Sub RichTextBox1_TextChanged(sender As Object, e As System.EventArgs) Handles TextBox1.TextChanged
+        ' Loading a file sets TextBox1.Text, which raises this event, so every opened file is
+        ' written straight back as plain text.
+        If TreeView1.SelectedNode.Text = ih Then
+            Exit Sub
+        End If
+        If TreeView1.SelectedNode.ToolTipText = "" Then Exit Sub
+        TextBox1.SaveFile(TreeView1.SelectedNode.ToolTipText, RichTextBoxStreamType.PlainText)
+    End Sub
+
+    Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
+        If TreeView1.SelectedNode Is Nothing Then Exit Sub
+        TextBox1.SaveFile(TreeView1.SelectedNode.ToolTipText, RichTextBoxStreamType.PlainText)
+        Dim tc() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
+        ia = CInt(tc(0))
+        Select Case ia
+            Case 0
+                MsgBox("Arquivo salvo" & vbNewLine & "Lembre-se que o Bros Edit - General Editor usa o sistema de save automatico, você muda algo na caixa de texto e automaticamente é salvo !")
+            Case 1
+                MsgBox("File saved" & vbNewLine & "Remember thar Bros Edit - General Editor use the system of auto saving, you digit something in the textbox and it saves.")
+        End Select
+    End Sub
+
+    Private Sub ToolStripButton2_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton2.Click
+        Dim fb As New FolderBrowserDialog
+        fb.ShowDialog()
+        If fb.SelectedPath = Nothing Or fb.SelectedPath = "" Then Exit Sub
+
+        Cursor.Current = Cursors.WaitCursor
+        Dim s
+        ' ms is set only in ToolStripButton3_Click, which is why this button starts disabled and
+        ' is enabled only there.
+        If MsgBox(ms, vbYesNo) = vbYes Then
+            s = My.Computer.FileSystem.GetFiles(fb.SelectedPath, FileIO.SearchOption.SearchAllSubDirectories)
+        Else
+            s = My.Computer.FileSystem.GetFiles(fb.SelectedPath)
+        End If
+        Dim fg() As String = Split(fb.SelectedPath, "\")
+        Dim a As Integer
+        a = TreeView1.Nodes.Add(fg(fg.Length - 1), fg(fg.Length - 1), 0, 1).Index
+        ih = fg(fg.Length - 1)
+        TreeView1.Nodes(a).ToolTipText = fb.SelectedPath
+        Dim b
+        For b = 0 To (s.Count - 1)
+            Dim x() As String
+            x = Split(s.Item(b).ToString, "\")
+            TreeView1.Nodes(a).Nodes.Add(x(x.Length - 1), x(x.Length - 1), 2, 2)
+            ' A new root has no children, so child b is always the node just added in this loop.
+            TreeView1.Nodes(a).Nodes.Item(b).ToolTipText = s.Item(b).ToString
+        Next
+        Dim l As Integer
+        For l = 0 To (TreeView1.Nodes.Count - 1)
+            TreeView1.Nodes(l).Collapse()
+        Next
+
+        ToolStripButton1.Enabled = True
+        Cursor.Current = Cursors.Arrow
+    End Sub
+
+    Private Sub ToolStripButton4_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton4.Click
+        My.Forms.ext.Show()
+    End Sub
+End Class
