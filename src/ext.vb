@@ -16,6 +16,7 @@ Public Class ext
         ' Rewrites extensions.txt from the whole list, one entry per line, replacing its old
         ' contents.
         Dim saz As New IO.StreamWriter(Application.StartupPath & "/extensions.txt", False, System.Text.Encoding.Default)
+        saz.NewLine = vbCrLf
         Dim i As Integer
         For i = 0 To ListBox1.Items.Count - 1
             saz.WriteLine(ListBox1.Items(i))
@@ -28,6 +29,7 @@ Public Class ext
         ListBox1.Items.Remove(ListBox1.SelectedItem)
         ' Saves the list again so the file matches it after the removal.
         Dim saz As New IO.StreamWriter(Application.StartupPath & "/extensions.txt", False, System.Text.Encoding.Default)
+        saz.NewLine = vbCrLf
         Dim i As Integer
         For i = 0 To ListBox1.Items.Count - 1
             saz.WriteLine(ListBox1.Items(i))

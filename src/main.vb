@@ -5,9 +5,10 @@ Imports System.Runtime.InteropServices
 Public Class main
     Dim wn As String = Environment.GetEnvironmentVariable("windir")
     Dim ia = 1
-    Private Sub main_Closing(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Me.FormClosing
+    Private Sub main_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Application.Exit also closes other open forms, such as the one shown by
-        ' ToolStripButton4.
+        ' ToolStripButton4. It raises this event again, which must not call it once more.
+        If e.CloseReason = CloseReason.ApplicationExitCall Then Exit Sub
         Application.Exit()
     End Sub
     Private Sub main_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
