@@ -22,21 +22,16 @@ Public Class MainTests
 
     <Fact>
     Public Sub ClosingTheMainWindowEndsTheProgram()
-        ' Application.Exit ends the message loop of its thread, so this runs on a thread of its own.
-        Dim failure As Exception = Nothing
+        ' The program runs as it starts, through My.Application, on a thread of its own; a timer
+        ' closes the main window once it is shown. Run returns when the program ends.
         Dim run As New Threading.Thread(
             Sub()
-                Try
-                    Dim program = Forms.com
-                    program.Show()
-                    Forms.main.Close()
-                    Assert.True(program.IsDisposed)
-                Catch ex As Exception
-                    failure = ex
-                End Try
+                Dim quit As New Timer With {.Interval = 100}
+                AddHandler quit.Tick, Sub() If Forms.main.Visible Then Forms.main.Close()
+                quit.Start()
+                Global.BrosEditGeneralEditor.My.MyProject.Application.Run({})
             End Sub)
         run.Start()
-        run.Join()
-        If failure IsNot Nothing Then Throw failure
+        Assert.True(run.Join(30000))
     End Sub
 End Class
