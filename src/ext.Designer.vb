@@ -77,7 +77,6 @@ Partial Class ext
         Me.AcceptButton = Me.OK_Button
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
-        Me.CancelButton = Me.Cancel_Button
         Me.ClientSize = New System.Drawing.Size(297, 190)
         Me.Controls.Add(Me.ListBox1)
         Me.Controls.Add(Me.TableLayoutPanel1)

@@ -12,6 +12,8 @@ Public Class ext
                 ListBox1.Items.Add(InputBox("Input the desired extension without '.'"))
 
         End Select
+        ' A cancelled or empty prompt adds no entry.
+        ListBox1.Items.Remove("")
 
         ' Rewrites extensions.txt from the whole list, one entry per line, replacing its old
         ' contents.

@@ -85,10 +85,11 @@ Public Class main
         ToolStripButton2.Enabled = True
     End Sub
     Dim ih
+    ' The file node whose text the editor holds; the edits are saved to it.
+    Dim ed As TreeNode
     Private Sub TreeView1_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
-        ' ih holds only the name of the most recently added folder root, so any node whose text
-        ' equals it is treated as that root and never read as a file.
-        If TreeView1.SelectedNode.Text = ih Then
+        ' Folder roots are the only nodes without a parent, and are never read as files.
+        If TreeView1.SelectedNode.Parent Is Nothing Then
             Exit Sub
         End If
         Dim d As Boolean = 0
@@ -128,22 +129,24 @@ Public Class main
 
         TextBox1.Enabled = True
         TextBox1.BackColor = Color.White
+        ed = Nothing
         TextBox1.Text = My.Computer.FileSystem.ReadAllText(TreeView1.SelectedNode.ToolTipText, System.Text.Encoding.Default)
+        ed = TreeView1.SelectedNode
     End Sub
 
     Private Sub RichTextBox1_TextChanged(sender As Object, e As System.EventArgs) Handles TextBox1.TextChanged
-        ' Loading a file sets TextBox1.Text, which raises this event, so every opened file is
-        ' written straight back as plain text.
-        If TreeView1.SelectedNode.Text = ih Then
+        ' Loading a file sets TextBox1.Text, which raises this event while ed is Nothing, so an
+        ' opened file is not written back until it is changed.
+        If ed Is Nothing Then
             Exit Sub
         End If
-        If TreeView1.SelectedNode.ToolTipText = "" Then Exit Sub
-        TextBox1.SaveFile(TreeView1.SelectedNode.ToolTipText, RichTextBoxStreamType.PlainText)
+        If ed.ToolTipText = "" Then Exit Sub
+        TextBox1.SaveFile(ed.ToolTipText, RichTextBoxStreamType.PlainText)
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
-        If TreeView1.SelectedNode Is Nothing Then Exit Sub
-        TextBox1.SaveFile(TreeView1.SelectedNode.ToolTipText, RichTextBoxStreamType.PlainText)
+        If ed Is Nothing Then Exit Sub
+        TextBox1.SaveFile(ed.ToolTipText, RichTextBoxStreamType.PlainText)
         Dim tc() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
         ia = CInt(tc(0))
         Select Case ia

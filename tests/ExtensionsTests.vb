@@ -12,6 +12,9 @@ Public Class ExtensionsTests
         Dim dialog = OpenExtensions()
         Assert.Equal({"txt", "c", "h"}, dialog.ListBox1.Items.Cast(Of String)())
         dialog.ListBox1.SelectedItem = "c"
+        ' Escape, as a form handles it, removes nothing.
+        GetType(Form).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, {Keys.Escape})
+        Assert.Equal("txt" & vbCrLf & "c" & vbCrLf & "h" & vbCrLf, File.ReadAllText(ExtensionsFile))
         dialog.Cancel_Button.PerformClick()
         Assert.Equal("txt" & vbCrLf & "h" & vbCrLf, File.ReadAllText(ExtensionsFile))
         dialog.Close()

@@ -31,17 +31,26 @@ Public Class TreeTests
     <InlineData(1, "Editing: ")>
     Public Sub SelectingAListedFileLoadsItIntoTheEditor(language As Integer, editing As String)
         File.WriteAllText(LangFile, language & vbCrLf)
-        Dim main = OpenFolder()
+        File.WriteAllText(Path.Combine(Folder, "a.txt"), "olá" & vbCrLf & "mundo")
+        Dim main = OpenFolder("Yes")
+        main.TreeView1.SelectedNode = FileNode(main, "c.c")
         Dim node = FileNode(main, "a.txt")
         main.TreeView1.SelectedNode = node
         AssertDialogsAsExpected()
-        Assert.Equal("hello", main.TextBox1.Text)
+        ' Loading a file writes to neither file.
+        Assert.Equal("int x;", File.ReadAllText(Path.Combine(Folder, "sub", "c.c")))
+        Assert.Equal("olá" & vbCrLf & "mundo", File.ReadAllText(Path.Combine(Folder, "a.txt")))
+        Assert.Equal("olá" & vbLf & "mundo", main.TextBox1.Text.Replace(vbCr, ""))
         Assert.Equal(editing & node.Text, main.ToolStripLabel1.Text)
     End Sub
 
     <Fact>
-    Public Sub SelectingTheNewestRootDoesNothing()
+    Public Sub SelectingAFolderRootDoesNothing()
         Dim main = OpenFolder()
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes(0)
+        Answer(Pick(Path.Combine(Folder, "sub")), Click("No"))
+        main.ToolStripButton2.PerformClick()
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes(1)
         main.TreeView1.SelectedNode = main.TreeView1.Nodes(0)
         AssertDialogsAsExpected()
         Assert.False(main.TextBox1.Enabled)
@@ -80,11 +89,20 @@ Public Class TreeTests
     End Sub
 
     <Fact>
-    Public Sub EachChangeInTheEditorIsWrittenToTheFile()
+    Public Sub EachChangeInTheEditorIsWrittenToTheLoadedFile()
         Dim main = OpenFolder()
         main.TreeView1.SelectedNode = FileNode(main, "a.txt")
         main.TextBox1.Text = "changed"
         Assert.Equal("changed", File.ReadAllText(Path.Combine(Folder, "a.txt")))
+        ' Neither a file that was not loaded nor a new tree takes the place of the loaded file.
+        Answer(Click("Cancel"))
+        main.TreeView1.SelectedNode = FileNode(main, "b.md")
+        main.TextBox1.Text = "again"
+        OpenFolder()
+        main.TextBox1.Text = "once more"
+        AssertDialogsAsExpected()
+        Assert.Equal("# notes", File.ReadAllText(Path.Combine(Folder, "b.md")))
+        Assert.Equal("once more", File.ReadAllText(Path.Combine(Folder, "a.txt")))
     End Sub
 
     <Fact>
@@ -92,6 +110,7 @@ Public Class TreeTests
         Dim main = OpenFolder()
         main.TreeView1.SelectedNode = FileNode(main, "a.txt")
         File.WriteAllText(Path.Combine(Folder, "a.txt"), "stale")
+        main.TreeView1.SelectedNode = main.TreeView1.Nodes(0)
         Answer(Click("OK"))
         main.ToolStripButton1.PerformClick()
         AssertDialogsAsExpected()
