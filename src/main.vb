@@ -69,7 +69,6 @@ Public Class main
         Dim a As Integer
         ' Image index 0 is the normal icon and 1 the selected icon. File nodes use index 2.
         a = TreeView1.Nodes.Add(sty(sty.Length - 1), sty(sty.Length - 1), 0, 1).Index
-        ih = sty(sty.Length - 1)
         TreeView1.Nodes(a).ToolTipText = fb.SelectedPath
         Dim b
         For b = 0 To (s.Count - 1)
@@ -84,7 +83,6 @@ Public Class main
         Cursor.Current = Cursors.Arrow
         ToolStripButton2.Enabled = True
     End Sub
-    Dim ih
     ' The file node whose text the editor holds; the edits are saved to it.
     Dim ed As TreeNode
     Private Sub TreeView1_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
@@ -174,7 +172,6 @@ Public Class main
         Dim fg() As String = Split(fb.SelectedPath, "\")
         Dim a As Integer
         a = TreeView1.Nodes.Add(fg(fg.Length - 1), fg(fg.Length - 1), 0, 1).Index
-        ih = fg(fg.Length - 1)
         TreeView1.Nodes(a).ToolTipText = fb.SelectedPath
         Dim b
         For b = 0 To (s.Count - 1)
