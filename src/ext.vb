@@ -2,9 +2,9 @@ Public Class ext
     ''' <summary>
     ''' Language index from the first line of lang.txt: 0 is Portuguese, 1 is English.
     ''' </summary>
-    Dim ia
+    Dim language
     Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
-        Select Case ia
+        Select Case language
             Case 0
                 ListBox1.Items.Add(InputBox("Digite a extensão que deseja adicionar, sem '.'"))
 
@@ -48,11 +48,11 @@ Public Class ext
 
     Private Sub ext_Load(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles MyBase.Load
         main.Enabled = False
-        Dim ld() As String
+        Dim langLines() As String
         ' Only the first CR LF line is used; CInt throws if it is not a number.
-        ld = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), Chr(13) + Chr(10))
-        ia = CInt(ld(0))
-        Select Case ia
+        langLines = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), Chr(13) + Chr(10))
+        language = CInt(langLines(0))
+        Select Case language
             Case 0
                 Me.Text = "Extensões"
                 OK_Button.Text = "Adicionar"

@@ -4,7 +4,7 @@ Imports System.Runtime.InteropServices
 
 Public Class main
     Dim wn As String = Environment.GetEnvironmentVariable("windir")
-    Dim ia = 1
+    Dim language = 1
     Private Sub main_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Application.Exit also closes other open forms, such as the one shown by
         ' ToolStripButton4. It raises this event again, which must not call it once more.
@@ -12,11 +12,11 @@ Public Class main
         Application.Exit()
     End Sub
     Private Sub main_Load(sender As System.Object, e As System.EventArgs) Handles Me.Load
-        Dim langa() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
+        Dim langLines() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
         ' The first line of lang.txt selects the language: 0 is Portuguese and 1 is English. CInt
         ' throws if that line is not numeric.
-        ia = CInt(langa(0))
-        Select Case ia
+        language = CInt(langLines(0))
+        Select Case language
             Case 0
                 'sopt
                 Me.Text = "Bros Edit - General Editor"
@@ -44,7 +44,7 @@ Public Class main
     Dim ms, ms2
     Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton3.Click
         Dim fb As New FolderBrowserDialog
-        Select Case ia
+        Select Case language
             Case 0
                 ms = "Gostaria de checar as sub pastas tambêm ?"
                 ms2 = "O arquivo escolhido não é do formato TXT, C ou H, ou editor abrirará com o programa padrão."
@@ -116,9 +116,9 @@ Public Class main
             Exit Sub
         End If
         'end
-        Dim ma() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
-        ia = CInt(ma(0))
-        Select Case ia
+        Dim langLines() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
+        language = CInt(langLines(0))
+        Select Case language
             Case 0
                 ToolStripLabel1.Text = "Editando: " & TreeView1.SelectedNode.Text
             Case 1
@@ -145,9 +145,9 @@ Public Class main
     Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
         If ed Is Nothing Then Exit Sub
         TextBox1.SaveFile(ed.ToolTipText, RichTextBoxStreamType.PlainText)
-        Dim tc() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
-        ia = CInt(tc(0))
-        Select Case ia
+        Dim langLines() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
+        language = CInt(langLines(0))
+        Select Case language
             Case 0
                 MsgBox("Arquivo salvo" & vbNewLine & "Lembre-se que o Bros Edit - General Editor usa o sistema de save automatico, você muda algo na caixa de texto e automaticamente é salvo !")
             Case 1
