@@ -41,73 +41,73 @@ Public Class main
         TreeView1.Size = New Size(Me.Width - (Me.Width - 176), Me.Height - 60)
     End Sub
     Dim fs As FileAttribute = Nothing
-    Dim ms, ms2
+    Dim subfoldersQuestion, unlistedMessage
     Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton3.Click
         Dim fb As New FolderBrowserDialog
         Select Case language
             Case 0
-                ms = "Gostaria de checar as sub pastas tambêm ?"
-                ms2 = "O arquivo escolhido não é do formato TXT, C ou H, ou editor abrirará com o programa padrão."
+                subfoldersQuestion = "Gostaria de checar as sub pastas tambêm ?"
+                unlistedMessage = "O arquivo escolhido não é do formato TXT, C ou H, ou editor abrirará com o programa padrão."
             Case 1
-                ms = "Do you wanna check for subfolders too ?"
-                ms2 = "The selected file is not a TXT, C or H file, the editor will open it with the default program"
+                subfoldersQuestion = "Do you wanna check for subfolders too ?"
+                unlistedMessage = "The selected file is not a TXT, C or H file, the editor will open it with the default program"
         End Select
         fb.ShowDialog()
         If fb.SelectedPath = Nothing Or fb.SelectedPath = "" Then Exit Sub
 
         Cursor.Current = Cursors.WaitCursor
-        Dim s
-        If MsgBox(ms, vbYesNo) = vbYes Then
-            s = My.Computer.FileSystem.GetFiles(fb.SelectedPath, FileIO.SearchOption.SearchAllSubDirectories)
+        Dim files
+        If MsgBox(subfoldersQuestion, vbYesNo) = vbYes Then
+            files = My.Computer.FileSystem.GetFiles(fb.SelectedPath, FileIO.SearchOption.SearchAllSubDirectories)
         Else
-            s = My.Computer.FileSystem.GetFiles(fb.SelectedPath)
+            files = My.Computer.FileSystem.GetFiles(fb.SelectedPath)
         End If
         ' Open Folder replaces the whole tree, while Add Folder appends a root and collapses every
         ' root.
         TreeView1.Nodes.Clear()
-        Dim sty() As String = Split(fb.SelectedPath, "\")
-        Dim a As Integer
+        Dim pathParts() As String = Split(fb.SelectedPath, "\")
+        Dim rootIndex As Integer
         ' Image index 0 is the normal icon and 1 the selected icon. File nodes use index 2.
-        a = TreeView1.Nodes.Add(sty(sty.Length - 1), sty(sty.Length - 1), 0, 1).Index
-        TreeView1.Nodes(a).ToolTipText = fb.SelectedPath
+        rootIndex = TreeView1.Nodes.Add(pathParts(pathParts.Length - 1), pathParts(pathParts.Length - 1), 0, 1).Index
+        TreeView1.Nodes(rootIndex).ToolTipText = fb.SelectedPath
         Dim b
-        For b = 0 To (s.Count - 1)
-            Dim x() As String
-            x = Split(s.Item(b).ToString, "\")
-            TreeView1.Nodes(a).Nodes.Add(x(x.Length - 1), x(x.Length - 1), 2, 2)
+        For b = 0 To (files.Count - 1)
+            Dim fileParts() As String
+            fileParts = Split(files.Item(b).ToString, "\")
+            TreeView1.Nodes(rootIndex).Nodes.Add(fileParts(fileParts.Length - 1), fileParts(fileParts.Length - 1), 2, 2)
             ' A new root has no children, so child b is always the node just added in this loop.
-            TreeView1.Nodes(a).Nodes.Item(b).ToolTipText = s.Item(b).ToString
+            TreeView1.Nodes(rootIndex).Nodes.Item(b).ToolTipText = files.Item(b).ToString
         Next
-        TreeView1.Nodes(a).Expand()
+        TreeView1.Nodes(rootIndex).Expand()
         ToolStripButton1.Enabled = True
         Cursor.Current = Cursors.Arrow
         ToolStripButton2.Enabled = True
     End Sub
     ' The file node whose text the editor holds; the edits are saved to it.
-    Dim ed As TreeNode
+    Dim loadedNode As TreeNode
     Private Sub TreeView1_AfterSelect(sender As Object, e As System.Windows.Forms.TreeViewEventArgs) Handles TreeView1.AfterSelect
         ' Folder roots are the only nodes without a parent, and are never read as files.
         If TreeView1.SelectedNode.Parent Is Nothing Then
             Exit Sub
         End If
-        Dim d As Boolean = 0
+        Dim unlisted As Boolean = 0
         ' The file is read again on every selection, with one extension per line and no dot.
-        Dim i() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/extensions.txt", System.Text.Encoding.Default), vbNewLine)
+        Dim extensions() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/extensions.txt", System.Text.Encoding.Default), vbNewLine)
         Dim a As Integer
-        For a = 0 To (i.Length - 1)
+        For a = 0 To (extensions.Length - 1)
             ' EndsWith here is case-sensitive, so an entry "txt" matches "notes.txt" but not
             ' "NOTES.TXT".
-            If Not TreeView1.SelectedNode.ToolTipText.EndsWith("." & i(a)) Then
-                d = 1
+            If Not TreeView1.SelectedNode.ToolTipText.EndsWith("." & extensions(a)) Then
+                unlisted = 1
             Else
-                d = 0
+                unlisted = 0
                 Exit For
             End If
         Next
-        ' d ends True only when no line of extensions.txt matched, because the first match resets
-        ' it and leaves the loop.
-        If d Then
-            If MsgBox(ms2, vbOKCancel, "!!!!!!!!") = vbCancel Then Exit Sub
+        ' unlisted ends True only when no line of extensions.txt matched, because the first match
+        ' resets it and leaves the loop.
+        If unlisted Then
+            If MsgBox(unlistedMessage, vbOKCancel, "!!!!!!!!") = vbCancel Then Exit Sub
             Try
                 Process.Start(TreeView1.SelectedNode.ToolTipText)
             Catch ex As Exception
@@ -127,24 +127,24 @@ Public Class main
 
         TextBox1.Enabled = True
         TextBox1.BackColor = Color.White
-        ed = Nothing
+        loadedNode = Nothing
         TextBox1.Text = My.Computer.FileSystem.ReadAllText(TreeView1.SelectedNode.ToolTipText, System.Text.Encoding.Default)
-        ed = TreeView1.SelectedNode
+        loadedNode = TreeView1.SelectedNode
     End Sub
 
     Private Sub RichTextBox1_TextChanged(sender As Object, e As System.EventArgs) Handles TextBox1.TextChanged
-        ' Loading a file sets TextBox1.Text, which raises this event while ed is Nothing, so an
-        ' opened file is not written back until it is changed.
-        If ed Is Nothing Then
+        ' Loading a file sets TextBox1.Text, which raises this event while loadedNode is Nothing, so
+        ' an opened file is not written back until it is changed.
+        If loadedNode Is Nothing Then
             Exit Sub
         End If
-        If ed.ToolTipText = "" Then Exit Sub
-        TextBox1.SaveFile(ed.ToolTipText, RichTextBoxStreamType.PlainText)
+        If loadedNode.ToolTipText = "" Then Exit Sub
+        TextBox1.SaveFile(loadedNode.ToolTipText, RichTextBoxStreamType.PlainText)
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
-        If ed Is Nothing Then Exit Sub
-        TextBox1.SaveFile(ed.ToolTipText, RichTextBoxStreamType.PlainText)
+        If loadedNode Is Nothing Then Exit Sub
+        TextBox1.SaveFile(loadedNode.ToolTipText, RichTextBoxStreamType.PlainText)
         Dim langLines() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
         language = CInt(langLines(0))
         Select Case language
@@ -161,25 +161,25 @@ Public Class main
         If fb.SelectedPath = Nothing Or fb.SelectedPath = "" Then Exit Sub
 
         Cursor.Current = Cursors.WaitCursor
-        Dim s
-        ' ms is set only in ToolStripButton3_Click, which is why this button starts disabled and
-        ' is enabled only there.
-        If MsgBox(ms, vbYesNo) = vbYes Then
-            s = My.Computer.FileSystem.GetFiles(fb.SelectedPath, FileIO.SearchOption.SearchAllSubDirectories)
+        Dim files
+        ' subfoldersQuestion is set only in ToolStripButton3_Click, which is why this button starts
+        ' disabled and is enabled only there.
+        If MsgBox(subfoldersQuestion, vbYesNo) = vbYes Then
+            files = My.Computer.FileSystem.GetFiles(fb.SelectedPath, FileIO.SearchOption.SearchAllSubDirectories)
         Else
-            s = My.Computer.FileSystem.GetFiles(fb.SelectedPath)
+            files = My.Computer.FileSystem.GetFiles(fb.SelectedPath)
         End If
-        Dim fg() As String = Split(fb.SelectedPath, "\")
-        Dim a As Integer
-        a = TreeView1.Nodes.Add(fg(fg.Length - 1), fg(fg.Length - 1), 0, 1).Index
-        TreeView1.Nodes(a).ToolTipText = fb.SelectedPath
+        Dim pathParts() As String = Split(fb.SelectedPath, "\")
+        Dim rootIndex As Integer
+        rootIndex = TreeView1.Nodes.Add(pathParts(pathParts.Length - 1), pathParts(pathParts.Length - 1), 0, 1).Index
+        TreeView1.Nodes(rootIndex).ToolTipText = fb.SelectedPath
         Dim b
-        For b = 0 To (s.Count - 1)
-            Dim x() As String
-            x = Split(s.Item(b).ToString, "\")
-            TreeView1.Nodes(a).Nodes.Add(x(x.Length - 1), x(x.Length - 1), 2, 2)
+        For b = 0 To (files.Count - 1)
+            Dim fileParts() As String
+            fileParts = Split(files.Item(b).ToString, "\")
+            TreeView1.Nodes(rootIndex).Nodes.Add(fileParts(fileParts.Length - 1), fileParts(fileParts.Length - 1), 2, 2)
             ' A new root has no children, so child b is always the node just added in this loop.
-            TreeView1.Nodes(a).Nodes.Item(b).ToolTipText = s.Item(b).ToString
+            TreeView1.Nodes(rootIndex).Nodes.Item(b).ToolTipText = files.Item(b).ToString
         Next
         Dim l As Integer
         For l = 0 To (TreeView1.Nodes.Count - 1)
