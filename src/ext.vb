@@ -17,27 +17,27 @@ Public Class ext
 
         ' Rewrites extensions.txt from the whole list, one entry per line, replacing its old
         ' contents.
-        Dim saz As New IO.StreamWriter(Application.StartupPath & "/extensions.txt", False, System.Text.Encoding.Default)
-        saz.NewLine = vbCrLf
+        Dim writer As New IO.StreamWriter(Application.StartupPath & "/extensions.txt", False, System.Text.Encoding.Default)
+        writer.NewLine = vbCrLf
         Dim i As Integer
         For i = 0 To ListBox1.Items.Count - 1
-            saz.WriteLine(ListBox1.Items(i))
+            writer.WriteLine(ListBox1.Items(i))
         Next
-        saz.Dispose()
-        saz.Close()
+        writer.Dispose()
+        writer.Close()
     End Sub
 
     Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
         ListBox1.Items.Remove(ListBox1.SelectedItem)
         ' Saves the list again so the file matches it after the removal.
-        Dim saz As New IO.StreamWriter(Application.StartupPath & "/extensions.txt", False, System.Text.Encoding.Default)
-        saz.NewLine = vbCrLf
+        Dim writer As New IO.StreamWriter(Application.StartupPath & "/extensions.txt", False, System.Text.Encoding.Default)
+        writer.NewLine = vbCrLf
         Dim i As Integer
         For i = 0 To ListBox1.Items.Count - 1
-            saz.WriteLine(ListBox1.Items(i))
+            writer.WriteLine(ListBox1.Items(i))
         Next
-        saz.Dispose()
-        saz.Close()
+        writer.Dispose()
+        writer.Close()
 
     End Sub
 
@@ -63,14 +63,14 @@ Public Class ext
                 Cancel_Button.Text = "Remove"
         End Select
 
-        Dim sns() As String
+        Dim extensionLines() As String
         ' The newline after the last entry yields an empty final piece, skipped below.
-        sns = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/extensions.txt", System.Text.Encoding.Default), Chr(13) + Chr(10))
+        extensionLines = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/extensions.txt", System.Text.Encoding.Default), Chr(13) + Chr(10))
         Dim i As Integer
-        For i = 0 To sns.Length - 1
-            If sns(i) = Nothing Or sns(i) = "" Then
+        For i = 0 To extensionLines.Length - 1
+            If extensionLines(i) = Nothing Or extensionLines(i) = "" Then
             Else
-                ListBox1.Items.Add(sns(i))
+                ListBox1.Items.Add(extensionLines(i))
             End If
         Next
     End Sub
