@@ -32,7 +32,7 @@ Partial Class main
         Me.ToolStripSeparator2 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStripLabel1 = New System.Windows.Forms.ToolStripLabel()
         Me.ToolStripButton4 = New System.Windows.Forms.ToolStripButton()
-        Me.TextBox1 = New System.Windows.Forms.RichTextBox()
+        Me.RichTextBox1 = New System.Windows.Forms.RichTextBox()
         Me.TreeView1 = New System.Windows.Forms.TreeView()
         Me.ToolStripSeparator4 = New System.Windows.Forms.ToolStripSeparator()
         Me.ToolStrip1.SuspendLayout()
@@ -102,18 +102,18 @@ Partial Class main
         Me.ToolStripButton4.Size = New System.Drawing.Size(63, 22)
         Me.ToolStripButton4.Text = "Extensions"
         '
-        'TextBox1
+        'RichTextBox1
         '
-        Me.TextBox1.BackColor = System.Drawing.SystemColors.Control
-        Me.TextBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
-        Me.TextBox1.DetectUrls = False
-        Me.TextBox1.Enabled = False
-        Me.TextBox1.Font = New System.Drawing.Font("Comic Sans MS", 10.25!)
-        Me.TextBox1.Location = New System.Drawing.Point(183, 28)
-        Me.TextBox1.Name = "TextBox1"
-        Me.TextBox1.Size = New System.Drawing.Size(800, 564)
-        Me.TextBox1.TabIndex = 4
-        Me.TextBox1.Text = ""
+        Me.RichTextBox1.BackColor = System.Drawing.SystemColors.Control
+        Me.RichTextBox1.BorderStyle = System.Windows.Forms.BorderStyle.FixedSingle
+        Me.RichTextBox1.DetectUrls = False
+        Me.RichTextBox1.Enabled = False
+        Me.RichTextBox1.Font = New System.Drawing.Font("Comic Sans MS", 10.25!)
+        Me.RichTextBox1.Location = New System.Drawing.Point(183, 28)
+        Me.RichTextBox1.Name = "RichTextBox1"
+        Me.RichTextBox1.Size = New System.Drawing.Size(800, 564)
+        Me.RichTextBox1.TabIndex = 4
+        Me.RichTextBox1.Text = ""
         '
         'TreeView1
         '
@@ -136,7 +136,7 @@ Partial Class main
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(983, 589)
         Me.Controls.Add(Me.TreeView1)
-        Me.Controls.Add(Me.TextBox1)
+        Me.Controls.Add(Me.RichTextBox1)
         Me.Controls.Add(Me.ToolStrip1)
         Me.Icon = CType(resources.GetObject("$this.Icon"), System.Drawing.Icon)
         Me.Name = "main"
@@ -155,7 +155,7 @@ Partial Class main
     Friend WithEvents ToolStripSeparator1 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripSeparator3 As System.Windows.Forms.ToolStripSeparator
     Friend WithEvents ToolStripLabel1 As System.Windows.Forms.ToolStripLabel
-    Friend WithEvents TextBox1 As System.Windows.Forms.RichTextBox
+    Friend WithEvents RichTextBox1 As System.Windows.Forms.RichTextBox
     Friend WithEvents TreeView1 As System.Windows.Forms.TreeView
     Friend WithEvents ToolStripButton4 As System.Windows.Forms.ToolStripButton
     Friend WithEvents ToolStripSeparator4 As System.Windows.Forms.ToolStripSeparator

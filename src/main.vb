@@ -35,7 +35,7 @@ Public Class main
         End Select
     End Sub
     Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged
-        TextBox1.Size = New Size(Me.Width - 198, Me.Height - 60)
+        RichTextBox1.Size = New Size(Me.Width - 198, Me.Height - 60)
         ' Width - (Width - 176) is always 176, so the tree width stays fixed. A 1000-pixel form
         ' gives the text box 802 and the tree 176.
         TreeView1.Size = New Size(Me.Width - (Me.Width - 176), Me.Height - 60)
@@ -125,26 +125,26 @@ Public Class main
                 ToolStripLabel1.Text = "Editing: " & TreeView1.SelectedNode.Text
         End Select
 
-        TextBox1.Enabled = True
-        TextBox1.BackColor = Color.White
+        RichTextBox1.Enabled = True
+        RichTextBox1.BackColor = Color.White
         loadedNode = Nothing
-        TextBox1.Text = My.Computer.FileSystem.ReadAllText(TreeView1.SelectedNode.ToolTipText, System.Text.Encoding.Default)
+        RichTextBox1.Text = My.Computer.FileSystem.ReadAllText(TreeView1.SelectedNode.ToolTipText, System.Text.Encoding.Default)
         loadedNode = TreeView1.SelectedNode
     End Sub
 
-    Private Sub RichTextBox1_TextChanged(sender As Object, e As System.EventArgs) Handles TextBox1.TextChanged
-        ' Loading a file sets TextBox1.Text, which raises this event while loadedNode is Nothing, so
-        ' an opened file is not written back until it is changed.
+    Private Sub RichTextBox1_TextChanged(sender As Object, e As System.EventArgs) Handles RichTextBox1.TextChanged
+        ' Loading a file sets RichTextBox1.Text, which raises this event while loadedNode is
+        ' Nothing, so an opened file is not written back until it is changed.
         If loadedNode Is Nothing Then
             Exit Sub
         End If
         If loadedNode.ToolTipText = "" Then Exit Sub
-        TextBox1.SaveFile(loadedNode.ToolTipText, RichTextBoxStreamType.PlainText)
+        RichTextBox1.SaveFile(loadedNode.ToolTipText, RichTextBoxStreamType.PlainText)
     End Sub
 
     Private Sub ToolStripButton1_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton1.Click
         If loadedNode Is Nothing Then Exit Sub
-        TextBox1.SaveFile(loadedNode.ToolTipText, RichTextBoxStreamType.PlainText)
+        RichTextBox1.SaveFile(loadedNode.ToolTipText, RichTextBoxStreamType.PlainText)
         Dim langLines() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbNewLine)
         language = CInt(langLines(0))
         Select Case language

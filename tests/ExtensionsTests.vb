@@ -31,7 +31,7 @@ Public Class ExtensionsTests
         dialog.Close()
         main.TreeView1.SelectedNode = FileNode(main, "b.md")
         AssertDialogsAsExpected()
-        Assert.Equal("# notes", main.TextBox1.Text)
+        Assert.Equal("# notes", main.RichTextBox1.Text)
     End Sub
 
     <Fact>

@@ -16,7 +16,7 @@ Public Class MainTests
         Dim main = Forms.main
         main.Show()
         main.Size = New Size(1000, 700)
-        Assert.Equal(New Size(802, 640), main.TextBox1.Size)
+        Assert.Equal(New Size(802, 640), main.RichTextBox1.Size)
         Assert.Equal(New Size(176, 640), main.TreeView1.Size)
     End Sub
 

@@ -40,7 +40,7 @@ Public Class TreeTests
         ' Loading a file writes to neither file.
         Assert.Equal("int x;", File.ReadAllText(Path.Combine(Folder, "sub", "c.c")))
         Assert.Equal("olá" & vbCrLf & "mundo", File.ReadAllText(Path.Combine(Folder, "a.txt")))
-        Assert.Equal("olá" & vbLf & "mundo", main.TextBox1.Text.Replace(vbCr, ""))
+        Assert.Equal("olá" & vbLf & "mundo", main.RichTextBox1.Text.Replace(vbCr, ""))
         Assert.Equal(editing & node.Text, main.ToolStripLabel1.Text)
     End Sub
 
@@ -53,7 +53,7 @@ Public Class TreeTests
         main.TreeView1.SelectedNode = main.TreeView1.Nodes(1)
         main.TreeView1.SelectedNode = main.TreeView1.Nodes(0)
         AssertDialogsAsExpected()
-        Assert.False(main.TextBox1.Enabled)
+        Assert.False(main.RichTextBox1.Enabled)
     End Sub
 
     <Fact>
@@ -76,7 +76,7 @@ Public Class TreeTests
             waited += 100
         End While
         Assert.True(File.Exists(script & ".ran"))
-        Assert.False(main.TextBox1.Enabled)
+        Assert.False(main.RichTextBox1.Enabled)
     End Sub
 
     <Fact>
@@ -92,14 +92,14 @@ Public Class TreeTests
     Public Sub EachChangeInTheEditorIsWrittenToTheLoadedFile()
         Dim main = OpenFolder()
         main.TreeView1.SelectedNode = FileNode(main, "a.txt")
-        main.TextBox1.Text = "changed"
+        main.RichTextBox1.Text = "changed"
         Assert.Equal("changed", File.ReadAllText(Path.Combine(Folder, "a.txt")))
         ' Neither a file that was not loaded nor a new tree takes the place of the loaded file.
         Answer(Click("Cancel"))
         main.TreeView1.SelectedNode = FileNode(main, "b.md")
-        main.TextBox1.Text = "again"
+        main.RichTextBox1.Text = "again"
         OpenFolder()
-        main.TextBox1.Text = "once more"
+        main.RichTextBox1.Text = "once more"
         AssertDialogsAsExpected()
         Assert.Equal("# notes", File.ReadAllText(Path.Combine(Folder, "b.md")))
         Assert.Equal("once more", File.ReadAllText(Path.Combine(Folder, "a.txt")))
