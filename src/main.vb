@@ -34,7 +34,7 @@ Public Class main
                 Me.Text = "Bros Edit - General Editor"
         End Select
     End Sub
-    Private Sub Form1_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged
+    Private Sub main_SizeChanged(ByVal sender As Object, ByVal e As EventArgs) Handles Me.SizeChanged
         RichTextBox1.Size = New Size(Me.Width - 198, Me.Height - 60)
         ' Width - (Width - 176) is always 176, so the tree width stays fixed. A 1000-pixel form
         ' gives the text box 802 and the tree 176.
