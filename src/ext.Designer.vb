@@ -24,8 +24,8 @@ Partial Class ext
     Private Sub InitializeComponent()
         Dim resources As System.ComponentModel.ComponentResourceManager = New System.ComponentModel.ComponentResourceManager(GetType(ext))
         Me.TableLayoutPanel1 = New System.Windows.Forms.TableLayoutPanel()
-        Me.OK_Button = New System.Windows.Forms.Button()
-        Me.Cancel_Button = New System.Windows.Forms.Button()
+        Me.Add_Button = New System.Windows.Forms.Button()
+        Me.Remove_Button = New System.Windows.Forms.Button()
         Me.ListBox1 = New System.Windows.Forms.ListBox()
         Me.TableLayoutPanel1.SuspendLayout()
         Me.SuspendLayout()
@@ -36,8 +36,8 @@ Partial Class ext
         Me.TableLayoutPanel1.ColumnCount = 2
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
         Me.TableLayoutPanel1.ColumnStyles.Add(New System.Windows.Forms.ColumnStyle(System.Windows.Forms.SizeType.Percent, 50.0!))
-        Me.TableLayoutPanel1.Controls.Add(Me.OK_Button, 0, 0)
-        Me.TableLayoutPanel1.Controls.Add(Me.Cancel_Button, 1, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Add_Button, 0, 0)
+        Me.TableLayoutPanel1.Controls.Add(Me.Remove_Button, 1, 0)
         Me.TableLayoutPanel1.Location = New System.Drawing.Point(139, 149)
         Me.TableLayoutPanel1.Name = "TableLayoutPanel1"
         Me.TableLayoutPanel1.RowCount = 1
@@ -45,24 +45,24 @@ Partial Class ext
         Me.TableLayoutPanel1.Size = New System.Drawing.Size(146, 29)
         Me.TableLayoutPanel1.TabIndex = 0
         '
-        'OK_Button
+        'Add_Button
         '
-        Me.OK_Button.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.OK_Button.Location = New System.Drawing.Point(3, 3)
-        Me.OK_Button.Name = "OK_Button"
-        Me.OK_Button.Size = New System.Drawing.Size(67, 23)
-        Me.OK_Button.TabIndex = 0
-        Me.OK_Button.Text = "OK"
+        Me.Add_Button.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Add_Button.Location = New System.Drawing.Point(3, 3)
+        Me.Add_Button.Name = "Add_Button"
+        Me.Add_Button.Size = New System.Drawing.Size(67, 23)
+        Me.Add_Button.TabIndex = 0
+        Me.Add_Button.Text = "OK"
         '
-        'Cancel_Button
+        'Remove_Button
         '
-        Me.Cancel_Button.Anchor = System.Windows.Forms.AnchorStyles.None
-        Me.Cancel_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
-        Me.Cancel_Button.Location = New System.Drawing.Point(76, 3)
-        Me.Cancel_Button.Name = "Cancel_Button"
-        Me.Cancel_Button.Size = New System.Drawing.Size(67, 23)
-        Me.Cancel_Button.TabIndex = 1
-        Me.Cancel_Button.Text = "Cancel"
+        Me.Remove_Button.Anchor = System.Windows.Forms.AnchorStyles.None
+        Me.Remove_Button.DialogResult = System.Windows.Forms.DialogResult.Cancel
+        Me.Remove_Button.Location = New System.Drawing.Point(76, 3)
+        Me.Remove_Button.Name = "Remove_Button"
+        Me.Remove_Button.Size = New System.Drawing.Size(67, 23)
+        Me.Remove_Button.TabIndex = 1
+        Me.Remove_Button.Text = "Cancel"
         '
         'ListBox1
         '
@@ -74,7 +74,7 @@ Partial Class ext
         '
         'ext
         '
-        Me.AcceptButton = Me.OK_Button
+        Me.AcceptButton = Me.Add_Button
         Me.AutoScaleDimensions = New System.Drawing.SizeF(6.0!, 13.0!)
         Me.AutoScaleMode = System.Windows.Forms.AutoScaleMode.Font
         Me.ClientSize = New System.Drawing.Size(297, 190)
@@ -91,7 +91,7 @@ Partial Class ext
 
     End Sub
     Friend WithEvents TableLayoutPanel1 As System.Windows.Forms.TableLayoutPanel
-    Friend WithEvents OK_Button As System.Windows.Forms.Button
-    Friend WithEvents Cancel_Button As System.Windows.Forms.Button
+    Friend WithEvents Add_Button As System.Windows.Forms.Button
+    Friend WithEvents Remove_Button As System.Windows.Forms.Button
     Friend WithEvents ListBox1 As System.Windows.Forms.ListBox
 End Class

@@ -3,7 +3,7 @@ Public Class ext
     ''' Language index from the first line of lang.txt: 0 is Portuguese, 1 is English.
     ''' </summary>
     Dim language
-    Private Sub OK_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles OK_Button.Click
+    Private Sub Add_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Add_Button.Click
         Select Case language
             Case 0
                 ListBox1.Items.Add(InputBox("Digite a extensão que deseja adicionar, sem '.'"))
@@ -27,7 +27,7 @@ Public Class ext
         writer.Close()
     End Sub
 
-    Private Sub Cancel_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Cancel_Button.Click
+    Private Sub Remove_Button_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles Remove_Button.Click
         ListBox1.Items.Remove(ListBox1.SelectedItem)
         ' Saves the list again so the file matches it after the removal.
         Dim writer As New IO.StreamWriter(Application.StartupPath & "/extensions.txt", False, System.Text.Encoding.Default)
@@ -55,12 +55,12 @@ Public Class ext
         Select Case language
             Case 0
                 Me.Text = "Extensões"
-                OK_Button.Text = "Adicionar"
-                Cancel_Button.Text = "Remover"
+                Add_Button.Text = "Adicionar"
+                Remove_Button.Text = "Remover"
             Case 1
                 Me.Text = "Extensions"
-                OK_Button.Text = "Add"
-                Cancel_Button.Text = "Remove"
+                Add_Button.Text = "Add"
+                Remove_Button.Text = "Remove"
         End Select
 
         Dim extensionLines() As String

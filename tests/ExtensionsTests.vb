@@ -15,7 +15,7 @@ Public Class ExtensionsTests
         ' Escape, as a form handles it, removes nothing.
         GetType(Form).GetMethod("ProcessDialogKey", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(dialog, {Keys.Escape})
         Assert.Equal("txt" & vbCrLf & "c" & vbCrLf & "h" & vbCrLf, File.ReadAllText(ExtensionsFile))
-        dialog.Cancel_Button.PerformClick()
+        dialog.Remove_Button.PerformClick()
         Assert.Equal("txt" & vbCrLf & "h" & vbCrLf, File.ReadAllText(ExtensionsFile))
         dialog.Close()
         Assert.Equal({"txt", "h"}, OpenExtensions().ListBox1.Items.Cast(Of String)())
@@ -26,7 +26,7 @@ Public Class ExtensionsTests
         Dim main = OpenFolder()
         Dim dialog = OpenExtensions()
         Answer(Type("md"))
-        dialog.OK_Button.PerformClick()
+        dialog.Add_Button.PerformClick()
         Assert.Equal("txt" & vbCrLf & "c" & vbCrLf & "h" & vbCrLf & "md" & vbCrLf, File.ReadAllText(ExtensionsFile))
         dialog.Close()
         main.TreeView1.SelectedNode = FileNode(main, "b.md")
