@@ -50,7 +50,7 @@ Public Class ext
         main.Enabled = False
         Dim langLines() As String
         ' Only the first CR LF line is used; CInt throws if it is not a number.
-        langLines = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), Chr(13) + Chr(10))
+        langLines = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/lang.txt", System.Text.Encoding.Default), vbCrLf)
         language = CInt(langLines(0))
         Select Case language
             Case 0
@@ -65,7 +65,7 @@ Public Class ext
 
         Dim extensionLines() As String
         ' The newline after the last entry yields an empty final piece, skipped below.
-        extensionLines = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/extensions.txt", System.Text.Encoding.Default), Chr(13) + Chr(10))
+        extensionLines = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/extensions.txt", System.Text.Encoding.Default), vbCrLf)
         Dim i As Integer
         For i = 0 To extensionLines.Length - 1
             If extensionLines(i) = Nothing Or extensionLines(i) = "" Then

@@ -90,7 +90,7 @@ Public Class main
         If TreeView1.SelectedNode.Parent Is Nothing Then
             Exit Sub
         End If
-        Dim unlisted As Boolean = 0
+        Dim unlisted As Boolean = False
         ' The file is read again on every selection, with one extension per line and no dot.
         Dim extensions() As String = Split(My.Computer.FileSystem.ReadAllText(Application.StartupPath & "/extensions.txt", System.Text.Encoding.Default), vbNewLine)
         Dim a As Integer
@@ -98,9 +98,9 @@ Public Class main
             ' EndsWith here is case-sensitive, so an entry "txt" matches "notes.txt" but not
             ' "NOTES.TXT".
             If Not TreeView1.SelectedNode.ToolTipText.EndsWith("." & extensions(a)) Then
-                unlisted = 1
+                unlisted = True
             Else
-                unlisted = 0
+                unlisted = False
                 Exit For
             End If
         Next
