@@ -1,9 +1,4 @@
-Imports Microsoft.VisualBasic.FileIO.FileSystem
-Imports System.IO
-Imports System.Runtime.InteropServices
-
 Public Class main
-    Dim wn As String = Environment.GetEnvironmentVariable("windir")
     Dim language = 1
     Private Sub main_Closing(ByVal sender As System.Object, ByVal e As System.Windows.Forms.FormClosingEventArgs) Handles Me.FormClosing
         ' Application.Exit also closes other open forms, such as the one shown by
@@ -40,7 +35,6 @@ Public Class main
         ' gives the text box 802 and the tree 176.
         TreeView1.Size = New Size(Me.Width - (Me.Width - 176), Me.Height - 60)
     End Sub
-    Dim fs As FileAttribute = Nothing
     Dim subfoldersQuestion, unlistedMessage
     Private Sub ToolStripButton3_Click(sender As System.Object, e As System.EventArgs) Handles ToolStripButton3.Click
         Dim fb As New FolderBrowserDialog
